@@ -63,7 +63,7 @@ Public Class ctlLanguageList
         Dim coll As ComboBox.ObjectCollection
 
         ' Can choose between neutral, specific, all.
-        cis = CultureInfo.GetCultures(CultureTypes.AllCultures)
+        cis = System.Globalization.CultureInfo.GetCultures(CultureTypes.AllCultures)
 
         With cboSupportedLocales
             coll = .Items
