@@ -63,7 +63,7 @@ Namespace Global.MlRuntime
             MaximizeBox = False
             MinimizeBox = False
             ShowInTaskbar = False
-            StartPosition = FormStartPosition.CenterParent
+            StartPosition = FormStartPosition.CenterScreen
             ClientSize = New Size(260, 200)
             lstLanguages.SetBounds(12, 12, 236, 140)
             lstLanguages.DisplayMember = "NativeName"

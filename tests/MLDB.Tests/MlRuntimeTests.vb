@@ -3,10 +3,7 @@ Imports Microsoft.Win32
 Imports MlRuntime
 
 Public Class MlRuntimeTests
-    Shared Sub New()
-        Environment.SetEnvironmentVariable("HOME", IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), "MlRuntimeTests")).FullName)
-        Console.WriteLine("HOME probe: " & Environment.GetFolderPath(Environment.SpecialFolder.Personal))
-    End Sub
+    ' HOME (and so Mono's registry) is a temp folder: MLDB.runsettings, set by Directory.Build.props.
 
     Private Shared Sub ApplySavedLanguage(ByVal Name As String)
         Registry.CurrentUser.CreateSubKey("Software\Solritec\MLDB").SetValue("UILanguage", Name)
