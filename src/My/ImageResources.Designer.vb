@@ -1,19 +1,37 @@
-' SKELETON - owned by the resources helper, to be replaced.
 Namespace My.Resources
+
+    ''' <summary>
+    ''' The icons of ImageResources.resx: Key for the key column, Checked and UnChecked for the
+    ''' checkbox columns.
+    ''' </summary>
     Friend Module ImageResources
-        Friend ReadOnly Property Key As Icon
+
+        Private resourceMan As Global.System.Resources.ResourceManager
+
+        Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
-                Return SystemIcons.Information
+                If resourceMan Is Nothing Then
+                    resourceMan = New Global.System.Resources.ResourceManager("MLDB.ImageResources", GetType(ImageResources).Assembly)
+                End If
+                Return resourceMan
             End Get
         End Property
-        Friend ReadOnly Property Checked As Icon
+
+        Friend ReadOnly Property Key() As System.Drawing.Icon
             Get
-                Return SystemIcons.Information
+                Return CType(ResourceManager.GetObject("Key"), System.Drawing.Icon)
             End Get
         End Property
-        Friend ReadOnly Property UnChecked As Icon
+
+        Friend ReadOnly Property Checked() As System.Drawing.Icon
             Get
-                Return SystemIcons.Information
+                Return CType(ResourceManager.GetObject("Checked"), System.Drawing.Icon)
+            End Get
+        End Property
+
+        Friend ReadOnly Property UnChecked() As System.Drawing.Icon
+            Get
+                Return CType(ResourceManager.GetObject("UnChecked"), System.Drawing.Icon)
             End Get
         End Property
     End Module
