@@ -1,6 +1,7 @@
 Imports System.Linq
 Imports System.Threading
 Imports Microsoft.Win32
+Imports MlRuntime
 
 ''' <summary>
 ''' Runs the program's own start, Sub Main, on an STA thread (needs a display: Xvfb). An
