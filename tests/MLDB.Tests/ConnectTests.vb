@@ -2,7 +2,7 @@ Imports System.Reflection
 Imports Microsoft.Win32
 
 Public Class ConnectTests
-    ' HOME (and so Mono's registry) is a temp folder: MLDB.runsettings, set by Directory.Build.props.
+    ' HOME (and so Mono's registry) is a temp folder: MLDB.runsettings.
     Private Const Flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic
 
     Private Shared Function Run(ByVal frm As MLDB.frmConnect, ByVal name As String) As Object
