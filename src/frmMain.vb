@@ -174,6 +174,7 @@ Friend Class frmMain
         mnuAddTable.Enabled = blnEnable
         mnuFromDb.Enabled = blnEnable
         mnuToDb.Enabled = blnEnable
+        MenuItem3.Enabled = blnEnable
     End Sub
 
     Private Sub InitMainTable()
@@ -185,10 +186,12 @@ Friend Class frmMain
             dgvTexts.Visible = False
             Dim Column As MldbDataSet.mldbColumnsRow
             For Each Column In modGlobal.dsMldb.mldbColumns
-                Tabber.TabPages.Add(Column.TableName & " / " & Column.TextColumn)
+                Dim Page As New TabPage(Column.TableName & " / " & Column.TextColumn)
                 ' The tag holds the ColumnId that InitTableForCurrentTab reads back to build the
-                ' query.
-                Tabber.TabPages(Tabber.TabCount - 1).Tag = Column.ColumnId
+                ' query. It is set before the page is added, since adding the first page already
+                ' raises SelectedIndexChanged.
+                Page.Tag = Column.ColumnId
+                Tabber.TabPages.Add(Page)
             Next
 
             If Tabber.TabCount > 0 Then
@@ -304,12 +307,12 @@ Friend Class frmMain
             ' Load the dataset
             dtTexts = New DataTable()
             ' A fresh table for every tab switch, because the column set changes with the selected
-            ' text column.
-            bsTexts.DataSource = dtTexts
-            dgvTexts.DataSource = bsTexts
-
+            ' text column. It is filled before it is bound, so the grid makes its columns from it.
             daTexts = New System.Data.OleDb.OleDbDataAdapter(strFullQ, modGlobal.AdoNetConnection)
             daTexts.Fill(dtTexts)
+
+            bsTexts.DataSource = dtTexts
+            dgvTexts.DataSource = bsTexts
 
             With dgvTexts
                 ' Write-protect columns
@@ -339,10 +342,9 @@ Friend Class frmMain
     Private Sub dgvTexts_CellValidating(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellValidatingEventArgs) Handles dgvTexts.CellValidating
         ' save changes
 
-        ' Only handle this if a) the cell is dirty and (b) if it is currently being edited. (We get the event each time the text box
-        ' gets focus...)
+        ' Only handle this if the cell is currently being edited. (We get the event each time the text box
+        ' gets focus...) The dirty flag is not asked: Mono's grid never sets it; an unchanged value is caught below.
         If dgvTexts.IsCurrentCellInEditMode Then
-            If dgvTexts.IsCurrentCellDirty Then
                 Dim NewValue As String
 
                 NewValue = e.FormattedValue.ToString
@@ -377,7 +379,6 @@ Friend Class frmMain
 
 
                 End If
-            End If
         End If
 
     End Sub
