@@ -274,10 +274,6 @@ Friend Class frmAddTable
             End If
         Next
 
-        ' The source is detached and cleared before the new list is bound, so no rows from an
-        ' earlier visit remain.
-        bsTables.DataSource = Nothing
-        bsTables.Clear()
         bsTables.DataSource = ListOfTables
         dgTables.Refresh()
         ' Next stays off after rebinding until dgTables_SelectionChanged accepts a selectable
@@ -303,8 +299,6 @@ Friend Class frmAddTable
             End If
         Next
 
-        bsColumns.DataSource = Nothing
-        bsColumns.Clear()
         bsColumns.DataSource = ListOfColumns
         dgColumns.Refresh()
         btNext.Enabled = False
@@ -403,9 +397,11 @@ Friend Class frmAddTable
             ' The fields are read by name, so these names must match the SELECT list built above.
             ' Key values must convert to Integer.
             KeyValue = CInt(dr(KeyColumn))
-            MyText = CStr(dr(SelectedColumn))
-
-            dsMldb.SaveText(LanguageRow, mColumnRow, KeyValue, MyText)
+            ' A NULL text is skipped, as the copy from the target database skips it.
+            If Not IsDBNull(dr(SelectedColumn)) Then
+                MyText = CStr(dr(SelectedColumn))
+                dsMldb.SaveText(LanguageRow, mColumnRow, KeyValue, MyText)
+            End If
             pbCopying.Value += 1
         End While
 

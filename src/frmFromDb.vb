@@ -289,8 +289,6 @@ Friend Class frmFromDb
             End If
         Next
         ' set ListOfSelectedTabsAndCols as datasource
-        bsSummaryList.DataSource = Nothing
-        bsSummaryList.Clear()
         bsSummaryList.DataSource = ListOfSelectedTabsAndCols
         dgSummary.Refresh()
         Dim rows As DataGridViewSelectedRowCollection

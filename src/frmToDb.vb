@@ -241,8 +241,6 @@ Friend Class frmToDb
             End If
         Next
 
-        Me.bsSummaryList.DataSource = Nothing
-        Me.bsSummaryList.Clear()
         Me.bsSummaryList.DataSource = Me.ListOfSelectedTabsAndCols
         Me.dgSummary.Refresh()
 
