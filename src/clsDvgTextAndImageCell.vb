@@ -49,6 +49,8 @@ Public Class clsDvgTextAndImageCell
                 mImageSize = Value.Size
                 Dim inheritedPadding As Padding = Me.InheritedStyle.Padding
                 Style.Padding = New Padding(mImageSize.Width, inheritedPadding.Top, inheritedPadding.Right, inheritedPadding.Bottom)
+                ' An image of the same size leaves the padding as it was, so the cell is repainted here.
+                If DataGridView IsNot Nothing Then DataGridView.InvalidateCell(Me)
             End If
         End Set
 

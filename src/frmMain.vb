@@ -307,10 +307,12 @@ Friend Class frmMain
             ' Load the dataset
             dtTexts = New DataTable()
             ' A fresh table for every tab switch, because the column set changes with the selected
-            ' text column. It is filled before it is bound, so the grid makes its columns from it.
+            ' text column. It is filled before it is bound, and the grid is unbound first, so the
+            ' grid makes its columns anew from it.
             daTexts = New System.Data.OleDb.OleDbDataAdapter(strFullQ, modGlobal.AdoNetConnection)
             daTexts.Fill(dtTexts)
 
+            dgvTexts.DataSource = Nothing
             bsTexts.DataSource = dtTexts
             dgvTexts.DataSource = bsTexts
 
