@@ -11,7 +11,7 @@ Imports MlRuntime
 Public Class StartTests
 
     Shared Sub New()
-        ' HOME (and so Mono's registry) is a temp folder: MLDB.runsettings, set by Directory.Build.props.
+        ' HOME (and so Mono's registry) is a temp folder: MLDB.runsettings, named by the test project.
         Registry.CurrentUser.CreateSubKey("Software\Solritec\MLDB").SetValue("LicenseOwner", "Test Owner")
     End Sub
 
@@ -21,6 +21,8 @@ Public Class StartTests
     Private Shared Sub RunMain(ByVal Check As Func(Of MLDB.frmMain, Boolean))
         Dim Failure As Exception = Nothing
         Dim Done As Boolean = False
+        ' No database is open at a start, whatever other tests left.
+        MLDB.modGlobal.AdoNetConnection = Nothing
         Dim t As New Thread(
             Sub()
                 AddHandler Application.Idle,
