@@ -71,8 +71,6 @@ Friend Class frmExcel
     End Sub
 
     Private Sub btNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btNext.Click
-        bsWorksheets.DataSource = Nothing
-        bsWorksheets.Clear()
         bsWorksheets.DataSource = ListWorksheets(txtFile.Text)
         SetStep(enumSteps.stepWorksheets)
     End Sub
