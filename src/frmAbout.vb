@@ -21,7 +21,7 @@ Friend Class frmAbout
         lblMldb.Text = ml_string(5, "Multi-Language Database")
         lblVersion.Text = ml_string(122, "Version ") + VersionString
         lblLicensedTo.Text = ml_string(123, "Licensed to ") + ProgramSettings.LicenseOwner
-        btOK.Text = ml_string(240, "OK")
+        btOK.Text = ml_string(231, "OK")
     End Sub
 
     Private Sub frmAbout_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
