@@ -383,7 +383,10 @@ Namespace Global.System.Data.OleDb
             DataAdapter = adapter
         End Sub
 
+        ' As with OLE DB, a parameter takes its column's type from the schema row. The builder reuses
+        ' parameters for the next row's command, whose columns may differ.
         Protected Overrides Sub ApplyParameterInfo(ByVal parameter As DbParameter, ByVal row As DataRow, ByVal statementType As StatementType, ByVal whereClause As Boolean)
+            parameter.DbType = CType(row(SchemaTableColumn.ProviderType), DbType)
         End Sub
 
         Protected Overrides Function GetParameterName(ByVal parameterOrdinal As Integer) As String

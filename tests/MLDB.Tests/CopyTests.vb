@@ -109,4 +109,24 @@ Public Class CopyTests
         Assert.Equal("Rot", TestDatabase.Sql(Cs, "SELECT Descr FROM Colors WHERE Id = 1"))
     End Sub
 
+    ' The second run leaves key 1 as the first run wrote it and changes key 2 after it.
+    <Fact>
+    Public Sub ToDbRunAgainWritesATextChangedAfterAnUnchangedOne()
+        For Each Text As String In {"Banane", "Birne"}
+            With modGlobal.dsMldb
+                .SaveText(.mldbLanguages.FindByLanguageId(1031), .mldbColumns.FindByColumnId(1), 2, Text)
+            End With
+            Answers.Enqueue(DialogResult.OK)
+            Using f As New frmToDb
+                RunWizard(f, AddressOf f.ShowToDbDialog,
+                    Sub()
+                        f.btNext.PerformClick()
+                        f.btNext.PerformClick()
+                    End Sub)
+            End Using
+        Next
+        Assert.Equal({"3 Records updated", "1 Records not found", "0 Empty strings ignored"}, Messages(1).Split({vbCrLf}, StringSplitOptions.None))
+        Assert.Equal("Birne", TestDatabase.Sql(Cs, "SELECT Name FROM Products WHERE Id = 2"))
+    End Sub
+
 End Class
