@@ -180,6 +180,10 @@ Friend Class frmMain
     Private Sub InitMainTable()
         If Not AdoNetConnection Is Nothing Then
             Me.Cursor = Cursors.WaitCursor
+            ' No page is loaded while the pages are rebuilt: removing the selected page selects an
+            ' old one, whose ColumnId the new database may not hold, and the first new page is not
+            ' yet laid out, so the grid would scroll to the old current row.
+            RemoveHandler Tabber.SelectedIndexChanged, AddressOf Tabber_SelectedIndexChanged
             Tabber.TabPages.Clear()
             ' The grid stays hidden when there are no tabs, since only InitTableForCurrentTab
             ' shows it again.
@@ -188,11 +192,11 @@ Friend Class frmMain
             For Each Column In modGlobal.dsMldb.mldbColumns
                 Dim Page As New TabPage(Column.TableName & " / " & Column.TextColumn)
                 ' The tag holds the ColumnId that InitTableForCurrentTab reads back to build the
-                ' query. It is set before the page is added, since adding the first page already
-                ' raises SelectedIndexChanged.
+                ' query.
                 Page.Tag = Column.ColumnId
                 Tabber.TabPages.Add(Page)
             Next
+            AddHandler Tabber.SelectedIndexChanged, AddressOf Tabber_SelectedIndexChanged
 
             If Tabber.TabCount > 0 Then
                 Tabber.SelectedIndex = 0
