@@ -319,6 +319,9 @@ Friend Class frmMain
             dgvTexts.DataSource = Nothing
             bsTexts.DataSource = dtTexts
             dgvTexts.DataSource = bsTexts
+            ' Shown before its language columns are set to fill it; Mono's grid sizes them only
+            ' when it is visible.
+            dgvTexts.Visible = True
 
             With dgvTexts
                 ' Write-protect columns
@@ -331,12 +334,11 @@ Friend Class frmMain
                 Next
             End With
 
-            ' Move/size/show the datagrid
+            ' Move/size the datagrid
             dgvTexts.Location = Tabber.Location + CType(Tabber.SelectedTab.Bounds.Location(), Size)
             dgvTexts.Size = Tabber.SelectedTab.Size
             dgvTexts.Dock = DockStyle.None
             dgvTexts.Anchor = AnchorStyles.Top Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Bottom
-            dgvTexts.Visible = True
             dgvTexts.BringToFront()
         End If
 
