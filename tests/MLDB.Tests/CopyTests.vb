@@ -69,6 +69,19 @@ Public Class CopyTests
         If failure IsNot Nothing Then Throw failure
     End Function
 
+    ' Runs Copy to Database to its end; its message is answered OK.
+    Private Sub RunToDb(ByVal IgnoreEmpty As Boolean)
+        Answers.Enqueue(DialogResult.OK)
+        Using f As New frmToDb
+            RunWizard(f, AddressOf f.ShowToDbDialog,
+                Sub()
+                    f.btNext.PerformClick()
+                    f.btNext.PerformClick()
+                    f.chkIgnoreEmptyStrings.Checked = IgnoreEmpty
+                End Sub)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub FromDbCopiesTheTextsIntoTheChosenLanguageSkippingNull()
         Answers.Enqueue(DialogResult.Cancel)
@@ -94,15 +107,7 @@ Public Class CopyTests
     <InlineData(True, "2 Records updated", "1 Empty strings ignored", Nothing)>
     <InlineData(False, "3 Records updated", "0 Empty strings ignored", "")>
     Public Sub ToDbWritesTheLanguageIntoTheColumnsByKey(ByVal IgnoreEmpty As Boolean, ByVal Updated As String, ByVal Ignored As String, ByVal EmptyText As String)
-        Answers.Enqueue(DialogResult.OK)
-        Using f As New frmToDb
-            RunWizard(f, AddressOf f.ShowToDbDialog,
-                Sub()
-                    f.btNext.PerformClick()
-                    f.btNext.PerformClick()
-                    f.chkIgnoreEmptyStrings.Checked = IgnoreEmpty
-                End Sub)
-        End Using
+        RunToDb(IgnoreEmpty)
         Assert.Equal({Updated, "1 Records not found", Ignored}, Messages(0).Split({vbCrLf}, StringSplitOptions.None))
         Assert.Equal("Apfel", TestDatabase.Sql(Cs, "SELECT Name FROM Products WHERE Id = 1"))
         Assert.Equal(If(EmptyText, CObj(DBNull.Value)), TestDatabase.Sql(Cs, "SELECT Name FROM Products WHERE Id = 2"))
@@ -116,14 +121,7 @@ Public Class CopyTests
             With modGlobal.dsMldb
                 .SaveText(.mldbLanguages.FindByLanguageId(1031), .mldbColumns.FindByColumnId(1), 2, Text)
             End With
-            Answers.Enqueue(DialogResult.OK)
-            Using f As New frmToDb
-                RunWizard(f, AddressOf f.ShowToDbDialog,
-                    Sub()
-                        f.btNext.PerformClick()
-                        f.btNext.PerformClick()
-                    End Sub)
-            End Using
+            RunToDb(True)
         Next
         Assert.Equal({"3 Records updated", "1 Records not found", "0 Empty strings ignored"}, Messages(1).Split({vbCrLf}, StringSplitOptions.None))
         Assert.Equal("Birne", TestDatabase.Sql(Cs, "SELECT Name FROM Products WHERE Id = 2"))
