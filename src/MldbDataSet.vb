@@ -137,6 +137,8 @@ Partial Class MldbDataSet
 
         Dim Row As mldbTextsRow = mldbTexts.FindByLanguageIdColumnIdKeyId (LRow.LanguageId, CRow.ColumnId, KeyID)
         If Row Is Nothing Then
+            ' An empty text means no row, so none is added for it.
+            If NewText.Length = 0 Then Exit Sub
             Row = dsMldb.mldbTexts.AddmldbTextsRow (LRow, CRow, KeyID, NewText)
         Else
             ' LanguageText may not be NULL, so an empty text deletes the row rather than storing a

@@ -2,8 +2,8 @@ Imports System.Drawing.Drawing2D
 Public Class clsDvgBooleanTextCell
 	Inherits DataGridViewTextBoxCell
 	''' <summary>
-	''' Shows fixed text in place of the stored boolean. The text is passed as both value and
-	''' formattedValue, so the base cell never formats the boolean.
+	''' Shows the column's TrueText or FalseText in place of the stored boolean. The text is passed
+	''' as both value and formattedValue, so the base cell never formats the boolean.
 	''' </summary>
 	Protected Overrides Sub Paint(ByVal graphics As System.Drawing.Graphics, _
 		  ByVal clipBounds As System.Drawing.Rectangle, _
@@ -24,10 +24,8 @@ Public Class clsDvgBooleanTextCell
 		If value Then
 
 			NewText = dgcTextCol.TrueText
-			NewText = MLString.ml_string(32, "Original Language")
 		Else
 			NewText = dgcTextCol.FalseText
-			NewText = ""
 		End If
 
 		MyBase.Paint(graphics, clipBounds, cellBounds, rowIndex, cellState, _

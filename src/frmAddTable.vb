@@ -228,7 +228,7 @@ Friend Class frmAddTable
             If AdoNetConnection.Provider.StartsWith("SQLOLEDB") Then
                 Dim FoundRows() As DataRow
                 FoundRows = dtOleDbKeys.Select( _
-                    "TABLE_NAME = '" & aTable.Name & "'")
+                    "TABLE_NAME = '" & Replace(aTable.Name, "'", "''") & "'")
 
                 ' The row count equals the number of key columns. A composite key shows
                 ' "(Multiple)".
@@ -404,6 +404,8 @@ Friend Class frmAddTable
             End If
             pbCopying.Value += 1
         End While
+        dr.Close()
+        cmdToRead.Dispose()
 
     End Sub
 

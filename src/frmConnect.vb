@@ -129,6 +129,10 @@ Friend Class frmConnect
                 AdoNetConn = mAdoNetCn
                 datasetMldb = mDataset
                 AdoConn = mAdoCn
+            Else
+                ' Nothing is handed out, so the connections opened here are closed.
+                If Not mAdoNetCn Is Nothing Then mAdoNetCn.Close()
+                If Not mAdoCn Is Nothing AndAlso mAdoCn.State = ObjectStateEnum.adStateOpen Then mAdoCn.Close()
             End If
 
         Catch ex As Exception
@@ -173,6 +177,7 @@ Friend Class frmConnect
                     'Delete record containing same connect string
                     recentKey.DeleteSubKeyTree(subkeyName)
                 End If
+                connectKey.Close()
             Next
             ' The names are read again because the loop above may have deleted some or all of
             ' them.
@@ -196,6 +201,8 @@ Friend Class frmConnect
         connectKey = recentKey.CreateSubKey(String.Format("Db{0:D5}", NewKeyId))
         connectKey.SetValue("Name", DbName)
         connectKey.SetValue("ConnectString", ConnectString)
+        connectKey.Close()
+        recentKey.Close()
     End Sub
 
     Private Sub StoreOriginalLanguage()
@@ -359,8 +366,15 @@ Friend Class frmConnect
                 mAdoNetCn = Nothing
             End If
             If mAdoNetCn Is Nothing Then
-                mAdoNetCn = New OleDbConnection(txtConnectString.Text)
-                mAdoNetCn.Open()
+                ' A connection that fails to open is dropped, so Next with the same string tries
+                ' again.
+                Try
+                    mAdoNetCn = New OleDbConnection(txtConnectString.Text)
+                    mAdoNetCn.Open()
+                Catch ex As Exception
+                    mAdoNetCn = Nothing
+                    MessageBox.Show(ex.Message, ml_string(5, "Multi-Language Database"))
+                End Try
             End If
 
             If mAdoNetCn Is Nothing OrElse mAdoNetCn.State <> ConnectionState.Open Then

@@ -66,10 +66,10 @@ Friend Class frmError
         Try
             If DialogueBox.ShowDialog = Windows.Forms.DialogResult.OK Then
                 FileStream = DirectCast(DialogueBox.OpenFile, System.IO.FileStream)
-                Dim sw As New System.IO.StreamWriter(FileStream)
-                sw.Write(Me.ReportString)
-                sw.Close()
-                FileStream.Close()
+                ' Closing the writer, also on a failed write, closes the file.
+                Using sw As New System.IO.StreamWriter(FileStream)
+                    sw.Write(Me.ReportString)
+                End Using
             End If
         Catch Exc As Exception
             MessageBox.Show(ml_string(146, "Error saving report.") & vbCrLf & Exc.Message, _

@@ -173,14 +173,15 @@ Friend Class frmExcel
                 ' The worksheet row of each key
                 Dim KeyRows As New Dictionary(Of Integer, Integer)
                 Dim cm As New OleDbCommand(String.Format("SELECT [{0}], [{1}] FROM [{2}]", ColRow.KeyColumn, ColRow.TextColumn, ColRow.TableName), AdoNetConnection)
-                Dim rd As OleDbDataReader = cm.ExecuteReader
-                While rd.Read
-                    Dim Row As Integer = KeyRows.Count + 2
-                    KeyRows.Add(CInt(rd.Item(0)), Row)
-                    ws.Cell(Row, 1).SetValue(CInt(rd.Item(0)))
-                    If Not IsDBNull(rd.Item(1)) Then ws.Cell(Row, 2).SetValue(CStr(rd.Item(1)))
-                End While
-                rd.Close()
+                ' Closed also when a key is no integer, so the connection is free again.
+                Using rd As OleDbDataReader = cm.ExecuteReader
+                    While rd.Read
+                        Dim Row As Integer = KeyRows.Count + 2
+                        KeyRows.Add(CInt(rd.Item(0)), Row)
+                        ws.Cell(Row, 1).SetValue(CInt(rd.Item(0)))
+                        If Not IsDBNull(rd.Item(1)) Then ws.Cell(Row, 2).SetValue(CStr(rd.Item(1)))
+                    End While
+                End Using
                 cm.Dispose()
 
                 For Each TextRow As MldbDataSet.mldbTextsRow In dsMldb.mldbTexts

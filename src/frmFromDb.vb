@@ -375,19 +375,23 @@ Friend Class frmFromDb
 
                 Dim recSelection As OleDbDataReader
                 recSelection = trtCommand.ExecuteReader
-                While recSelection.Read
-                    ' NULL texts are skipped but still advance the bar, so the bar reaches
-                    ' TextCount.
-                    If Not (IsDBNull(recSelection.Item(ColumnName))) Then
-                        ' The key column must hold values that CInt can convert.
-                        keyValue = CInt(recSelection.Item(KeyColumnname))
-                        Text = CStr(recSelection.Item(ColumnName))
-                        dsMldb.SaveText(langRow, columnRow, keyValue, Text)
-                    End If
-                    spCopying.Value = spCopying.Value + 1
-                End While
-                recSelection.Close()
-                trtCommand.Dispose()
+                ' The reader is closed also when a row fails, so the connection is free again.
+                Try
+                    While recSelection.Read
+                        ' NULL texts are skipped but still advance the bar, so the bar reaches
+                        ' TextCount.
+                        If Not (IsDBNull(recSelection.Item(ColumnName))) Then
+                            ' The key column must hold values that CInt can convert.
+                            keyValue = CInt(recSelection.Item(KeyColumnname))
+                            Text = CStr(recSelection.Item(ColumnName))
+                            dsMldb.SaveText(langRow, columnRow, keyValue, Text)
+                        End If
+                        spCopying.Value = spCopying.Value + 1
+                    End While
+                Finally
+                    recSelection.Close()
+                    trtCommand.Dispose()
+                End Try
             End If
         Next TabAndCol
         spCopying.Text = MLString.ml_string(166, "Finished")
@@ -407,9 +411,8 @@ Friend Class frmFromDb
 
     ' Force the current cell to the first column (the checkbox)
     Private Sub dgTables_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgTables.KeyDown
-        ' For rows after the first, the current cell moves to the checkbox column, so keys act on
-        ' the checkbox.
-        If dgTables.CurrentCell.RowIndex > 0 Then
+        ' In every row the current cell moves to the checkbox column, so keys act on the checkbox.
+        If Not dgTables.CurrentCell Is Nothing AndAlso dgTables.CurrentCell.ColumnIndex > 0 Then
             dgTables.CurrentCell = dgTables.CurrentRow.Cells.Item(0)
         End If
     End Sub
@@ -422,6 +425,7 @@ Friend Class frmFromDb
         btNext.Text = MLString.ml_string(16, "Next >>")
         btStart.Text = MLString.ml_string(22, "Start")
         colTable.HeaderText = MLString.ml_string(85, "Table")
+        Column2.TrueText = MLString.ml_string(32, "Original Language")
         Column.HeaderText = MLString.ml_string(86, "Column")
         ' Text 86 is shared by all "Column" headers, including the spare columns not in any grid.
         ColumnDataGridViewTextBoxColumn.HeaderText = MLString.ml_string(86, "Column")

@@ -444,6 +444,7 @@ Friend Class frmMain
 
                 strName = CStr(mruKey.GetValue("Name"))
                 strConnString = CStr(mruKey.GetValue("ConnectString"))
+                mruKey.Close()
 
                 ' Entries with an empty name or connection string are skipped and don't count
                 ' toward the limit of ten.
@@ -463,6 +464,7 @@ Friend Class frmMain
             Next i
 
         End If
+        SettingsKey.Close()
     End Sub
 
     Private Sub mnuChangeLanguage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuChangeLanguage.Click

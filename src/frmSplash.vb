@@ -37,16 +37,16 @@ Friend Class frmSplash
         Dim p As New Pen(Color.Navy, 1)
         ' The border sits 5 pixels inside each edge: a 300 by 200 client area gives a 290 by 190
         ' rectangle at (5,5).
-        Me.CreateGraphics().DrawRectangle(p, 5, 5, Me.ClientSize.Width - 10, Me.ClientSize.Height - 10)
+        e.Graphics.DrawRectangle(p, 5, 5, Me.ClientSize.Width - 10, Me.ClientSize.Height - 10)
 
         p.Dispose()
     End Sub
 
     Protected Overridable Sub ml_UpdateControls()
         'Update the on screen controls with the UI translated values...
-        Me.lblLicensedTo.Text = ml_string(93, "Licensed to ...")
+        Me.lblLicensedTo.Text = ml_string(123, "Licensed to ") + ProgramSettings.LicenseOwner
         Me.lblMldb.Text = ml_string(5, "Multi-Language Database")
-        Me.lblVersion.Text = ml_string(94, "Version ...")
+        Me.lblVersion.Text = ml_string(122, "Version ") + VersionString
 
     End Sub
 

@@ -121,7 +121,7 @@ Friend Class frmToDb
 #Region " Steps management "
 
     Private Sub btCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btCancel.Click
-        Response = DialogResult.OK
+        Response = DialogResult.Cancel
         Me.Close()
     End Sub
 
@@ -367,7 +367,7 @@ Friend Class frmToDb
     End Sub
 
     Private Sub dgTables_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles dgTables.KeyDown
-        If Me.dgTables.CurrentCell.RowIndex > 0 Then
+        If Not Me.dgTables.CurrentCell Is Nothing AndAlso Me.dgTables.CurrentCell.ColumnIndex > 0 Then
             Me.dgTables.CurrentCell = Me.dgTables.CurrentRow.Cells(0)
         End If
     End Sub
@@ -390,6 +390,7 @@ Friend Class frmToDb
         btStart.Text = ml_string(22, "Start")
         chkIgnoreEmptyStrings.Text = ml_string(82, "Do NOT copy empty strings")
         colTable.HeaderText = ml_string(85, "Table")
+        Column2.TrueText = ml_string(32, "Original Language")
         Column.HeaderText = ml_string(86, "Column")
         ColumnDataGridViewTextBoxColumn.HeaderText = ml_string(86, "Column")
         LanguageNameDataGridViewTextBoxColumn.HeaderText = ml_string(87, "Language")

@@ -27,6 +27,23 @@ Public Class ConnectTests
         Assert.Equal(4L, TestDatabase.Sql(cs, "SELECT Count(*) FROM sqlite_master WHERE name IN ('mldbAttributes', 'mldbLanguages', 'mldbColumns', 'mldbTexts')"))
     End Sub
 
+    ' A file that can't be opened is reported, and Next with the same string opens it once it is there.
+    <Fact>
+    Public Sub NextOnAMissingFileSaysSoAndOpensTheFileOnceItIsThere()
+        Dim File As String = IO.Path.GetTempFileName
+        IO.File.Delete(File)
+        Dim Messages As New List(Of String)
+        Using frm As New MLDB.frmConnect, t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub() TestDatabase.AnswerMessageBox(New Queue(Of DialogResult)({DialogResult.OK}), Messages)
+            t.Start()
+            frm.txtConnectString.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & File
+            Assert.False(Run(frm, "OpenDb"))
+            IO.File.WriteAllBytes(File, {})
+            Assert.True(Run(frm, "OpenDb"))
+        End Using
+        Assert.Equal({"Unable to open the database file"}, Messages)
+    End Sub
+
     <Fact>
     Public Sub RecentListNumbersItsKeysAndMovesAReusedStringToTheNewest()
         Registry.CurrentUser.DeleteSubKeyTree("Software\Solritec\MLDB\Recent", False)

@@ -1,4 +1,3 @@
-Imports System.Reflection
 Imports MLDB
 
 ' The program keeps its open database in modGlobal, and Mono's forms share one display: test classes
@@ -26,17 +25,6 @@ Public Class CopyTests
         modGlobal.dsMldb.Initialise(modGlobal.AdoNetConnection)
     End Sub
 
-    ' Answers the message box on screen with the next answer and keeps its text.
-    Private Sub AnswerMessageBox(ByVal sender As Object, ByVal e As EventArgs)
-        For Each frm As Form In Application.OpenForms
-            If frm.GetType.Name = "MessageBoxForm" AndAlso frm.DialogResult = DialogResult.None Then
-                Messages.Add(frm.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(frm))
-                frm.DialogResult = Answers.Dequeue
-                Exit For
-            End If
-        Next
-    End Sub
-
     Private Shared Function Ctl(ByVal f As Form, ByVal Name As String) As Object
         Return f.Controls.Find(Name, True)(0)
     End Function
@@ -62,7 +50,7 @@ Public Class CopyTests
                                               End Try
                                           End Sub
         Using t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, AddressOf AnswerMessageBox
+            AddHandler t.Tick, Sub() TestDatabase.AnswerMessageBox(Answers, Messages)
             t.Start()
             RunWizard = Show()
         End Using
@@ -101,6 +89,38 @@ Public Class CopyTests
         Assert.Equal(2, Messages.Count)
         Assert.Equal("Apple|  |Plum|Gone|Red", TestDatabase.Sql(Cs, "SELECT group_concat(LanguageText, '|') FROM
             (SELECT LanguageText FROM mldbTexts WHERE LanguageId = 1031 ORDER BY ColumnId, KeyId)"))
+    End Sub
+
+    ' A key in a text column of the first row goes to its tick box; with no columns registered
+    ' the empty list takes keys too.
+    <Fact>
+    Public Sub FromDbKeyInTheTableListGoesToTheTickBox()
+        Dim Column As Integer = -1
+        For Each Db As MldbDataSet In {modGlobal.dsMldb, Nothing}
+            modGlobal.dsMldb = If(Db, New MldbDataSet)
+            If Db Is Nothing Then modGlobal.dsMldb.Initialise(TestDatabase.Open(TestDatabase.Create))
+            Using f As New frmFromDb
+                AddHandler f.Shown, Sub()
+                                        Try
+                                            If Db IsNot Nothing Then f.dgTables.CurrentCell = f.dgTables.Rows(0).Cells(2)
+                                            GetType(DataGridView).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.dgTables, {New KeyEventArgs(Keys.A)})
+                                            If Db IsNot Nothing Then Column = f.dgTables.CurrentCell.ColumnIndex
+                                        Finally
+                                            f.Close()
+                                        End Try
+                                    End Sub
+                f.ShowFromDbDialog()
+            End Using
+        Next
+        Assert.Equal(0, Column)
+    End Sub
+
+    <Fact>
+    Public Sub ToDbCancelReturnsCancel()
+        Using f As New frmToDb
+            AddHandler f.Shown, Sub() f.btCancel.PerformClick()
+            Assert.Equal(DialogResult.Cancel, f.ShowToDbDialog())
+        End Using
     End Sub
 
     <Theory>

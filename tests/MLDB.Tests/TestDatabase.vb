@@ -27,6 +27,17 @@ Friend Module TestDatabase
         End Using
     End Function
 
+    ' Answers the message box on screen with the next of Answers and keeps its text in Messages.
+    Sub AnswerMessageBox(ByVal Answers As Queue(Of DialogResult), ByVal Messages As List(Of String))
+        For Each frm As Form In Application.OpenForms
+            If frm.GetType.Name = "MessageBoxForm" AndAlso frm.DialogResult = DialogResult.None Then
+                Messages.Add(frm.GetType.GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(frm))
+                frm.DialogResult = Answers.Dequeue
+                Exit For
+            End If
+        Next
+    End Sub
+
     ' An open OleDbConnection of the program's own stand-in (System.Data's type has the same name).
     Function Open(ByVal ConnectString As String) As Object
         Open = Activator.CreateInstance(GetType(MLDB.MldbDataSet).Assembly.GetType("System.Data.OleDb.OleDbConnection"), ConnectString)
