@@ -45,7 +45,7 @@ Public Class AddTableTests
     <Fact>
     Public Sub StartStoresTheColumnTextsAsOriginalLanguageTexts()
         TestDatabase.Sql(Cs, "CREATE TABLE Products (Id INTEGER PRIMARY KEY, Name NVARCHAR(50));
-            INSERT INTO Products VALUES (1, 'Apple'), (2, 'Pear');
+            INSERT INTO Products VALUES (1, 'Apple'), (2, 'Pear'), (3, NULL);
             INSERT INTO mldbLanguages VALUES (1033, 'English');
             INSERT INTO mldbAttributes VALUES ('OriginalLanguage', '1033', 1033)")
         Using f As frmAddTable = Wizard()
@@ -56,7 +56,7 @@ Public Class AddTableTests
             Member("SelectedColumn").SetValue(f, "Name")
             Assert.True(Member("AddEntryToMldbColumns").Invoke(f, Nothing))
             Member("btStart_Click").Invoke(f, New Object() {Nothing, EventArgs.Empty})
-            Assert.Equal(2, f.pbCopying.Value)
+            Assert.Equal(3, f.pbCopying.Value)
         End Using
         Assert.Equal("Pear", TestDatabase.Sql(Cs, "SELECT t.LanguageText FROM mldbTexts t JOIN mldbColumns c ON c.ColumnId = t.ColumnId
             WHERE c.TableName = 'Products' AND c.TextColumn = 'Name' AND c.KeyColumn = 'Id' AND t.LanguageId = 1033 AND t.KeyId = 2"))
