@@ -24,6 +24,8 @@ Public Class MlRuntimeTests
     <Fact>
     Public Sub ChoosingGermanUpdatesOpenFormsAndIsSaved()
         ApplySavedLanguage("en")
+        ' As Sub Main, which loads the settings before the splash shows them.
+        MLDB.modMain.ProgramSettings = New MLDB.clsProgramSettings
         Using Splash As New MLDB.frmSplash, frm As New SelectLanguage
             Assert.Equal("Multi-Language Database", Splash.lblMldb.Text)
             AddHandler frm.Shown, Sub()
