@@ -238,9 +238,7 @@ Friend Class frmExcel
                                 If xlRow.RowNumber() > 1 Then
                                     Dim Key As Integer = xlRow.Cell(1).GetValue(Of Integer)()
                                     Dim Text As String = xlRow.Cell(Col).GetString()
-                                    If Text.Length > 0 OrElse dsMldb.mldbTexts.FindByLanguageIdColumnIdKeyId(LangRow.LanguageId, ColRow.ColumnId, Key) IsNot Nothing Then
-                                        dsMldb.SaveText(LangRow, ColRow, Key, Text)
-                                    End If
+                                    dsMldb.SaveText(LangRow, ColRow, Key, Text)
                                 End If
                             Next
                         End If
