@@ -33,8 +33,9 @@ Public Class ConnectTests
         Dim File As String = IO.Path.GetTempFileName
         IO.File.Delete(File)
         Dim Messages As New List(Of String)
+        Dim Answers As New Queue(Of DialogResult)({DialogResult.OK})
         Using frm As New MLDB.frmConnect, t As New Timer With {.Interval = 100}
-            AddHandler t.Tick, Sub() TestDatabase.AnswerMessageBox(New Queue(Of DialogResult)({DialogResult.OK}), Messages)
+            AddHandler t.Tick, Sub() TestDatabase.AnswerMessageBox(Answers, Messages)
             t.Start()
             frm.txtConnectString.Text = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & File
             Assert.False(Run(frm, "OpenDb"))
