@@ -112,8 +112,7 @@ Friend Class frmMain
 
     Private Sub CopyToDb()
         Dim frm As New frmToDb
-        Dim result As Windows.Forms.DialogResult
-        result = frm.ShowToDbDialog()
+        frm.ShowToDbDialog()
     End Sub
 
     Private Sub ExcelImportExport()
@@ -238,9 +237,7 @@ Friend Class frmMain
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
-        Dim X As Exception
-        X = New Exception("Test exception")
-        Throw X
+        Throw New Exception("Test exception")
     End Sub
 
     Private Sub mnuHelpHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuHelpHelp.Click
@@ -270,7 +267,7 @@ Friend Class frmMain
         Dim Lang As MldbDataSet.mldbLanguagesRow
 
         strFrom = ""
-        intC = 2
+        intC = enumColumns.colFirstLanguage
 
         If Not Tabber.SelectedTab Is Nothing Then
             ' 0. load initial hidden columns
@@ -325,10 +322,10 @@ Friend Class frmMain
 
             With dgvTexts
                 ' Write-protect columns
-                .Columns(0).ReadOnly = True
-                .Columns(1).ReadOnly = True
+                .Columns(enumColumns.colText).ReadOnly = True
+                .Columns(enumColumns.colKey).ReadOnly = True
                 ' Everything after the key column is a language column and stays editable.
-                For intC = 2 To .Columns.Count - 1
+                For intC = enumColumns.colFirstLanguage To .Columns.Count - 1
                     .Columns(intC).ReadOnly = False
                     .Columns(intC).AutoSizeMode = DataGridViewAutoSizeColumnMode.Fill
                 Next
@@ -377,7 +374,7 @@ Friend Class frmMain
                         drCurrent = dvrCurrent.Row
                         ' Column 1 is KeyValue from the query. The key column must convert to
                         ' Integer, or CInt throws here.
-                        intKeyID = CInt(drCurrent(1))
+                        intKeyID = CInt(drCurrent(enumColumns.colKey))
 
                         ' Each edit is written straight away through SaveText. daTexts is only
                         ' used to fill the table, never to update it.
@@ -400,7 +397,7 @@ Friend Class frmMain
         ' With no stored entries the menu is left as it is, including any entries already shown.
         If SettingsKey.SubKeyCount > 0 Then
             Dim strName, strConnString As String
-            Dim i, c As Integer
+            Dim i As Integer
             Dim intFirstMruItem As Integer
             Dim MenuItem As MenuItem
             Dim mruKey As RegistryKey
