@@ -28,10 +28,10 @@ Friend Class frmToDb
     ''' Left 400 and Width 75 gives a client width of 483.
     ''' </summary>
     Private Sub AdjustFormSize()
-        Dim ll As Long = Panel1.Left
-        Panel2.SetBounds(CInt(ll), CInt(ll), Panel1.Width, Panel1.Height)
-        Panel3.SetBounds(CInt(ll), CInt(ll), Panel1.Width, Panel1.Height)
-        Me.SetClientSizeCore(CInt(btFinish.Left + btFinish.Width + ll), CInt(btFinish.Top + btFinish.Height + ll))
+        Dim PanelLeft As Integer = Panel1.Left
+        Panel2.SetBounds(PanelLeft, PanelLeft, Panel1.Width, Panel1.Height)
+        Panel3.SetBounds(PanelLeft, PanelLeft, Panel1.Width, Panel1.Height)
+        Me.SetClientSizeCore(btFinish.Left + btFinish.Width + PanelLeft, btFinish.Top + btFinish.Height + PanelLeft)
 
         ' Anchors are set only after the client size is fixed, so that the resize above does not
         ' shift the buttons or panels.
@@ -51,7 +51,7 @@ Friend Class frmToDb
 
     ''' <summary>
     ''' The values must stay contiguous and in order. stepFirst and stepTable share 0, and stepLast
-    ''' and stepCopy share 2. SetStep compares CurrentStep with 0 and with 2 directly.
+    ''' and stepCopy share 2. SetStep compares CurrentStep with stepFirst and stepLast.
     ''' </summary>
     Private Enum enumSteps
         stepFirst = 0
@@ -100,7 +100,7 @@ Friend Class frmToDb
         For Each mldbLanguage In dsMldb.mldbLanguages
             ' Only the language whose id equals the stored OriginalLanguage attribute is flagged.
             ' When the attribute is absent, the default -1 is compared instead.
-            ListOfLanguages.Add(New clsBooleanAndLanguage(CBool(mldbLanguage.LanguageId = mOriginalLcId), mldbLanguage.LanguageName, mldbLanguage.LanguageId))
+            ListOfLanguages.Add(New clsBooleanAndLanguage(mldbLanguage.LanguageId = mOriginalLcId, mldbLanguage.LanguageName, mldbLanguage.LanguageId))
         Next
         Me.bsLanguages.DataSource = Nothing
         Me.bsLanguages.Clear()
@@ -125,7 +125,7 @@ Friend Class frmToDb
         Me.Close()
     End Sub
 
-    Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFinish.Click
+    Private Sub btFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFinish.Click
         Response = DialogResult.OK
         Me.Close()
     End Sub
@@ -198,7 +198,7 @@ Friend Class frmToDb
                 Me.Panel3.BringToFront()
         End Select
 
-        btBack.Enabled = (CurrentStep > 0)
+        btBack.Enabled = (CurrentStep > enumSteps.stepFirst)
 
         Select Case CurrentStep
             Case enumSteps.stepTable
@@ -208,8 +208,8 @@ Friend Class frmToDb
             Case Else
         End Select
 
-        ' Step 2 is the last step, so Finish takes over from Next.
-        If CurrentStep < 2 Then
+        ' On the last step Finish takes over from Next.
+        If CurrentStep < enumSteps.stepLast Then
             btNext.Enabled = OkToGotoNextStep()
             btFinish.Enabled = False
         Else
@@ -255,8 +255,8 @@ Friend Class frmToDb
 
     Private Sub btStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btStart.Click
         Dim Txt As String
-        Dim celNum As Integer = 0
-        Dim rowNum As Integer = 0
+        Dim RecordsUpdated As Integer = 0
+        Dim RecordsNotFound As Integer = 0
         Dim EmptyStrings As Integer = 0
         Dim LangId As Integer = Nothing
         Dim selRows As DataGridViewSelectedRowCollection = dgLanguages.SelectedRows
@@ -332,10 +332,10 @@ Friend Class frmToDb
                         If dr.Length > 0 Then
                             Dim r As DataRow = dr(0)
                             r(col) = Txt
-                            celNum += 1
+                            RecordsUpdated += 1
                         Else
                             ' This counts texts whose key has no record in the table.
-                            rowNum += 1
+                            RecordsNotFound += 1
                         End If
                     End If
 
@@ -348,8 +348,8 @@ Friend Class frmToDb
             End If
         Next
         spCopying.Text = ml_string(166, "Finished")
-        MessageBox.Show(String.Format(ml_string(187, "{0} Records updated"), celNum) & vbCrLf & _
-                        String.Format(ml_string(188, "{0} Records not found"), rowNum) & vbCrLf & _
+        MessageBox.Show(String.Format(ml_string(187, "{0} Records updated"), RecordsUpdated) & vbCrLf & _
+                        String.Format(ml_string(188, "{0} Records not found"), RecordsNotFound) & vbCrLf & _
                         String.Format(ml_string(189, "{0} Empty strings ignored"), EmptyStrings), _
                         ml_string(5, "Multi-Language Database"), MessageBoxButtons.OK)
         btFinish.Enabled = True
