@@ -132,7 +132,7 @@ Friend Class frmFromDb
     End Sub
 
     ' Event Handler for the Finish Button
-    Private Sub btOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFinish.Click
+    Private Sub btFinish_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btFinish.Click
         Response = DialogResult.OK
         Close()
     End Sub
@@ -325,13 +325,13 @@ Friend Class frmFromDb
         For Each TabAndCol As clsTableAndColumnListItem In ListOfTablesAndColumns
             If TabAndCol.Enabled Then
                 ' count number of records in Table
-                Dim trtCommand As New OleDbCommand("SELECT Count(*) FROM " & QuoteName(TabAndCol.Table), AdoNetConnection)
-                Dim Count As Integer = CInt(trtCommand.ExecuteScalar)
+                Dim cmd As New OleDbCommand("SELECT Count(*) FROM " & QuoteName(TabAndCol.Table), AdoNetConnection)
+                Dim Count As Integer = CInt(cmd.ExecuteScalar)
                 TextCount = TextCount + Count
                 ' The shared AdoNetConnection is detached from the command before it is disposed,
                 ' because the copy loop below still uses it.
-                trtCommand.Connection = Nothing
-                trtCommand.Dispose()
+                cmd.Connection = Nothing
+                cmd.Dispose()
             End If
         Next
         ' continue only with the first selected language
@@ -367,14 +367,14 @@ Friend Class frmFromDb
                 spCopying.Text = TableName
                 columnRow = dsMldb.mldbColumns.FindByColumnId(ColumnId)
 
-                Dim mTableCommand As String
+                Dim sql As String
                 ' The names are bracketed in the SQL, but the reader below reads its fields by the
                 ' plain names.
-                mTableCommand = String.Format(" SELECT {0}, {1} FROM {2}", QuoteName(KeyColumnname), QuoteName(ColumnName), QuoteName(TableName))
-                Dim trtCommand As New OleDbCommand(mTableCommand, AdoNetConnection)
+                sql = String.Format(" SELECT {0}, {1} FROM {2}", QuoteName(KeyColumnname), QuoteName(ColumnName), QuoteName(TableName))
+                Dim cmdToRead As New OleDbCommand(sql, AdoNetConnection)
 
                 Dim recSelection As OleDbDataReader
-                recSelection = trtCommand.ExecuteReader
+                recSelection = cmdToRead.ExecuteReader
                 ' The reader is closed also when a row fails, so the connection is free again.
                 Try
                     While recSelection.Read
@@ -390,7 +390,7 @@ Friend Class frmFromDb
                     End While
                 Finally
                     recSelection.Close()
-                    trtCommand.Dispose()
+                    cmdToRead.Dispose()
                 End Try
             End If
         Next TabAndCol
