@@ -211,12 +211,12 @@ Friend Class frmConnect
         If Not culture Is Nothing Then
             Dim languageRow As MldbDataSet.mldbLanguagesRow = Nothing
             mDataset.AddLanguage(culture.LCID, culture.EnglishName, False, languageRow)
-            mDataset.SaveAttribute("OriginalLanguage", culture.EnglishName, CInt(culture.LCID))
+            mDataset.SaveAttribute("OriginalLanguage", culture.EnglishName, culture.LCID)
         End If
 
     End Sub
 
-    Private Sub btOK_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btFinish.Click
+    Private Sub btFinish_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btFinish.Click
         ' Without an open connection, Finish just closes the form and the result stays Cancel.
         If Not mAdoNetCn Is Nothing AndAlso mAdoNetCn.State = ConnectionState.Open Then
             Me.AddToRecentList()
@@ -602,7 +602,7 @@ Friend Class frmConnect
         mAdoNetCn.Close()
         mAdoNetCn.Open()
 
-        'Reqquery database
+        'Requery database
         If boolAllTables Then
             mDataset = New MldbDataSet
             mDataset.Initialise(mAdoNetCn)
