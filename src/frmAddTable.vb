@@ -66,11 +66,11 @@ Friend Class frmAddTable
     ''' </summary>
     Private Sub AdjustFormSize()
         'Panel2 ist zunächst identisch mit Panel1
-        Dim PanelLeft As Long = Panel1.Left
+        Dim PanelLeft As Integer = Panel1.Left
 
-        Panel2.SetBounds(CInt(PanelLeft), CInt(PanelLeft), CInt(Panel1.Width), CInt(Panel1.Height))
-        Panel3.SetBounds(CInt(PanelLeft), CInt(PanelLeft), CInt(Panel1.Width), CInt(Panel1.Height))
-        Me.SetClientSizeCore(CInt(btFinish.Left + btFinish.Width + PanelLeft), CInt(btFinish.Top + btFinish.Height + PanelLeft))
+        Panel2.SetBounds(PanelLeft, PanelLeft, Panel1.Width, Panel1.Height)
+        Panel3.SetBounds(PanelLeft, PanelLeft, Panel1.Width, Panel1.Height)
+        Me.SetClientSizeCore(btFinish.Left + btFinish.Width + PanelLeft, btFinish.Top + btFinish.Height + PanelLeft)
 
         'Change Anchors to allow resizing
         btCancel.Anchor = AnchorStyles.Left Or AnchorStyles.Bottom
