@@ -49,19 +49,19 @@ Public Class ctlLanguageList2
         End Set
     End Property
 
-    Private Sub FillCombo()
-        Dim mci As CultureInfo
-        Dim sa As CultureInfo() = CultureInfo.GetCultures(CultureTypes.AllCultures)
+    Private Sub FillList()
+        Dim ci As CultureInfo
+        Dim cis As CultureInfo() = CultureInfo.GetCultures(CultureTypes.AllCultures)
     
         With lstSupportedLocales.Items
             .Clear()
-            For Each mci In sa
-                .Add(New MyCultureInfo(mci))
+            For Each ci In cis
+                .Add(New MyCultureInfo(ci))
             Next
         End With
     End Sub
 
-    Private Sub ctlLanguageList_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub ctlLanguageList2_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         TT.SetToolTip(optSystemLocale, ml_string(121, "Show list in system language"))
         TT.SetToolTip(optEnglish, ml_string(120, "Show list in English"))
         TT.SetToolTip(optNative, ml_string(119, "Show list using native languages"))
@@ -70,7 +70,7 @@ Public Class ctlLanguageList2
         optSystemLocale.Checked = True
         ' Set explicitly, because CheckedChanged above may skip updating the mode.
         MyCultureInfo.mNameMode = MyCultureInfo.enumCultureName.cnSystem
-        FillCombo()
+        FillList()
     End Sub
 
     Private Sub OptionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles optSystemLocale.CheckedChanged, optRfc1766.CheckedChanged, optNative.CheckedChanged, optEnglish.CheckedChanged
